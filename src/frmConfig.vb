@@ -175,7 +175,7 @@ Public Class frmConfig
         End If
 
         Try
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "Interval", numInterval.Value, RegistryValueKind.String)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "Interval", CStr(numInterval.Value), RegistryValueKind.String)
         Catch ex As Exception
         End Try
 
