@@ -28,6 +28,7 @@ if [ -n "${DISPLAY:-}" ]; then
     mono DorneNia.exe "$@"
 else
     xvfb-run -a -s "-screen 0 1024x768x24" sh -c \
-        'trayer --edge bottom --align right --widthtype pixel --width 100 --heighttype pixel --height 24 & exec mono DorneNia.exe "$@"' \
+        'trayer --edge bottom --align right --widthtype pixel --width 100 --heighttype pixel --height 24 &
+         tray=$!; status=0; mono DorneNia.exe "$@" || status=$?; kill $tray; exit $status' \
         sh "$@"
 fi
