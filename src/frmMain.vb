@@ -179,7 +179,7 @@ Public Class frmMain
         CheckNow()
     End Sub
 
-    Private Sub tsmiViewInbox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiViewInbox.Click, niTray.DoubleClick
+    Private Sub tsmiViewInbox_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiViewInbox.Click
         Constants.OpenMailbox()
     End Sub
 

@@ -1,12 +1,16 @@
 Public Class PopupTests
 
+    Private Function ShowPopup(ByVal Action As frmPopup.FormActions) As frmPopup
+        Return OnUi(Function()
+                        Dim Popup As New frmPopup(Action)
+                        Popup.Show()
+                        Return Popup
+                    End Function)
+    End Function
+
     <Fact>
     Public Sub AboutPopupShowsTheProgramsDetails()
-        Dim Popup As frmPopup = OnUi(Function()
-                                         Dim p As New frmPopup(frmPopup.FormActions.About)
-                                         p.Show()
-                                         Return p
-                                     End Function)
+        Dim Popup As frmPopup = ShowPopup(frmPopup.FormActions.About)
         OnUi(Sub()
                  Assert.True(Popup.Visible)
                  Assert.True(Popup.pnlSlide1.Visible)
@@ -22,11 +26,7 @@ Public Class PopupTests
     <Fact>
     Public Sub NewVersionPopupShowsTheNoticeAndClosesItself()
         Language.LoadCurrentLanguage()
-        Dim Popup As frmPopup = OnUi(Function()
-                                         Dim p As New frmPopup(frmPopup.FormActions.NewVersion)
-                                         p.Show()
-                                         Return p
-                                     End Function)
+        Dim Popup As frmPopup = ShowPopup(frmPopup.FormActions.NewVersion)
         OnUi(Sub()
                  Assert.True(Popup.pnlNewVersion.Visible)
                  Assert.False(Popup.pnlSlide1.Visible)

@@ -44,6 +44,12 @@ Public Class frmMainTests
                 Assert.Equal("You have 2 unread conversations", OnUi(Function() Main.niTray.Text))
                 Dim Second As frmPopup = Assert.Single(OpenForms(Of frmPopup)())
                 Assert.Equal("Concert tickets", OnUi(Function() Second.lblSubject.Text))
+                CloseAll(Of frmPopup)()
+
+                OnUi(Sub() Main.tsmiTellMeAgain.PerformClick())
+                Dim Again As frmPopup = Assert.Single(OpenForms(Of frmPopup)())
+                Assert.Equal("Lunch on Friday?", OnUi(Function() Again.lblSubject.Text))
+                Assert.StartsWith("1 of 2 - ", OnUi(Function() Again.lblSeqTime.Text))
             Finally
                 StopMain()
             End Try
