@@ -24,11 +24,10 @@ trap 'kill $server_pid' EXIT
 export http_proxy="http://127.0.0.1:$port"
 
 cd "$root/src/bin/Debug/net48"
-if [ -n "${DISPLAY:-}" ]; then
-    mono DorneNia.exe "$@"
-else
-    xvfb-run -a -s "-screen 0 1024x768x24" sh -c \
-        'trayer --edge bottom --align right --widthtype pixel --width 100 --heighttype pixel --height 24 &
-         tray=$!; status=0; mono DorneNia.exe "$@" || status=$?; kill $tray; exit $status' \
-        sh "$@"
+if [ -z "${DISPLAY:-}" ]; then
+    start_xvfb
+    trayer --edge bottom --align right --widthtype pixel --width 100 --heighttype pixel --height 24 &
+    tray_pid=$!
+    trap 'kill $server_pid $tray_pid $xvfb_pid' EXIT
 fi
+mono DorneNia.exe "$@"

@@ -171,10 +171,10 @@ Public Class frmMainTests
         VersionCheck.NewVersionAvailable = False
         VersionCheck.UserMessageShown = False
         Using Server As New MailServer(CurrentVersion)
+            Server.WriteMailbox(MailServer.PASSWORD)
             SaveAccount(MailServer.USER, MailServer.PASSWORD)
             Dim Main As frmMain = StartMain(True)
             Try
-                CloseAll(Of frmPopup)()
                 WaitFor(Function() Not Main.tmrVersionCheck.Enabled)
                 Assert.Equal(Expected, OnUi(Function() Main.tsmiNewVersion.Available))
                 Dim Notices As List(Of frmPopup) = OpenForms(Of frmPopup)()

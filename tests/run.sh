@@ -9,12 +9,13 @@ cp "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/ne
 source "$root/stubs/env.sh"
 
 scratch="$(mktemp -d)"
-trap 'rm -rf "$scratch"' EXIT
+start_xvfb
+trap 'kill $xvfb_pid; rm -rf "$scratch"' EXIT
 export HOME="$scratch" MONO_REGISTRY_PATH="$scratch/machine-registry"
 unset http_proxy HTTP_PROXY
 cd "$out"
 status=0
-xvfb-run -a -s "-screen 0 1024x768x24" mono xunit.console.exe DorneNia.Tests.dll -noshadow "$@" 2>&1 \
+mono xunit.console.exe DorneNia.Tests.dll -noshadow "$@" 2>&1 \
     | tee "$scratch/output.txt" || status=$?
 # The runner's totals as one plain closing line.
 sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' "$scratch/output.txt" \
