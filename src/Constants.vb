@@ -43,7 +43,22 @@ Module Constants
             sMailAddr = sMailAddr.Remove(index, MAILTO_STRING.Length)
         End If
 
-        Dim ComposeNewMessageUrl As String = String.Format(COMPOSE_URL, sMailAddr)
+        ' A link's header fields (after "?") go on as fields of their own, the subject as "su". The
+        ' address and each value are decoded from the link and encoded again for the query.
+        Dim Fields As String = String.Empty
+        Dim QueryStart As Integer = sMailAddr.IndexOf("?")
+        If QueryStart >= 0 Then
+            For Each Field As String In sMailAddr.Substring(QueryStart + 1).Split("&"c)
+                Dim Pair As String() = Field.Split(New Char() {"="c}, 2)
+                If Pair.Length = 2 Then
+                    If LCase(Pair(0)) = "subject" Then Pair(0) = "su"
+                    Fields &= "&" & System.Web.HttpUtility.UrlEncode(LCase(Pair(0))) & "=" & System.Web.HttpUtility.UrlEncode(Uri.UnescapeDataString(Pair(1)))
+                End If
+            Next
+            sMailAddr = sMailAddr.Remove(QueryStart)
+        End If
+
+        Dim ComposeNewMessageUrl As String = String.Format(COMPOSE_URL, System.Web.HttpUtility.UrlEncode(Uri.UnescapeDataString(sMailAddr))) & Fields
         OpenUrl(ComposeNewMessageUrl)
     End Sub
     Public Sub OpenMailbox()

@@ -4,7 +4,10 @@ Public Class CommandlineTests
     Public Sub MailtoOpensComposePageForTheAddress()
         UseStandInBrowser()
         Assert.False(Commandline.HandleArgs({"-mailto", "mailto:kari@example.com"}))
-        Assert.Equal({"https://mail.google.com/mail/?ui=1&view=cm&fs=1&tf=1&to=kari@example.com"}, BrowserUrls(1))
+        BrowserUrls(1)
+        Assert.False(Commandline.HandleArgs({"-mailto", "MAILTO:kari@example.com?subject=Lunch%20%26%20coffee&body=At%2012?"}))
+        Assert.Equal({"https://mail.google.com/mail/?ui=1&view=cm&fs=1&tf=1&to=kari%40example.com",
+                      "https://mail.google.com/mail/?ui=1&view=cm&fs=1&tf=1&to=kari%40example.com&su=Lunch+%26+coffee&body=At+12%3f"}, BrowserUrls(2))
     End Sub
 
     <Fact>
