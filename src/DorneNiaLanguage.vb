@@ -14,6 +14,7 @@ Public Class DorneNiaLanguage
     ''' placeholders.
     ''' </summary>
     Public Options_SetDefaultButton As String = "Set {0} as default mailto handler"
+    Public Options_MsgMailtoFailed As String = "{0} could not be set as default mailto handler." & vbNewLine & "{1}"
     Public Options_IntervalGroup As String = "Interval"
     Public Options_IntervalInfo As String = "Set how often {0} should check your inbox for new conversations."
     ''' <summary>

@@ -125,6 +125,8 @@ Public Class frmConfig
             My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\mailto\DefaultIcon", "", """" + Application.ExecutablePath + """")
             btnMailto.Enabled = False
         Catch ex As Exception
+            ' A failure, such as a user without the rights to write these keys, is shown.
+            MessageBox.Show(String.Format(Language.LanguageStrings.Options_MsgMailtoFailed, My.Application.Info.Title, ex.Message), My.Application.Info.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
