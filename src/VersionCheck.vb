@@ -47,6 +47,9 @@ Module VersionCheck
         Catch ex As Exception
             NewVersionAvailable = False
             VersionCheckDone = True
+        Finally
+            ' The temp file has been read, or the download failed, so it goes.
+            If FileName <> String.Empty Then IO.File.Delete(FileName)
         End Try
     End Sub
 End Module

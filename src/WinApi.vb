@@ -78,14 +78,15 @@ Module WinApi
 
     ''' <summary>
     ''' Compares the topmost windows under the primary screen's top-left and bottom-right pixels.
-    ''' One handle for both means a single window spans the whole screen.
+    ''' One handle for both, other than the desktop's own, means a single window spans the whole
+    ''' screen.
     ''' </summary>
     Public Function IsFullscreen() As Boolean
 
         Dim ptr1 As IntPtr = WindowFromPoint(New Point(0, 0))
         ' Pixels run from 0 to size minus 1, so a 1920 by 1080 screen checks (1919, 1079).
         Dim ptr2 As IntPtr = WindowFromPoint(New Point(Screen.PrimaryScreen.Bounds.Width - 1, Screen.PrimaryScreen.Bounds.Height - 1))
-        If ptr1 = ptr2 Then Return True Else Return False
+        If ptr1 = ptr2 And ptr1 <> GetDesktopWindow() Then Return True Else Return False
 
     End Function
 

@@ -30,6 +30,7 @@ Public Class frmConfig
         Dim hkeyBrowsers As RegistryKey
         hkeyBrowsers = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Clients\StartMenuInternet", False)
         Browsers = hkeyBrowsers.GetSubKeyNames
+        hkeyBrowsers.Close()
         cbbBrowsers.Items.Clear()
         cbbBrowsers.Items.Add(New ComboItem(Language.LanguageStrings.Options_DefaultBrowser, DEFAULT_BROWSER))
 
@@ -253,7 +254,7 @@ Public Class frmConfig
         rbDefaultInboxUrl.Text = Language.LanguageStrings.Options_InboxUrlDefault
         lblInboxUrlInfo.Text = Language.LanguageStrings.Options_InboxUrlInfo
 
-        numInterval.Value = numInterval.Value
+        numInterval_ValueChanged(numInterval, EventArgs.Empty)
     End Sub
 
     Private Sub GetLanguageFiles()
@@ -311,6 +312,7 @@ Public Class frmConfig
         If ofd.ShowDialog = DialogResult.OK Then
             txtSoundFile.Text = ofd.FileName
         End If
+        ofd.Dispose()
     End Sub
 
     Private Sub tpGeneral_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tpGeneral.MouseClick

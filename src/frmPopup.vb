@@ -251,11 +251,12 @@ Public Class frmPopup
     Private Sub DrawDialogBorder()
         'Draw a border...
         Try
-            Dim Pen As New Pen(Color.FromKnownColor(KnownColor.ControlDarkDark), 1)
-            Dim r As Rectangle = Me.ClientRectangle
-            r.Width -= 1
-            r.Height -= 1
-            FormGraphics.DrawRectangle(Pen, r)
+            Using Pen As New Pen(Color.FromKnownColor(KnownColor.ControlDarkDark), 1)
+                Dim r As Rectangle = Me.ClientRectangle
+                r.Width -= 1
+                r.Height -= 1
+                FormGraphics.DrawRectangle(Pen, r)
+            End Using
         Catch ex As Exception
 
         End Try

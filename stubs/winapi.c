@@ -26,6 +26,13 @@ void *WindowFromPoint(POINT pt)
     return (void *)(((uintptr_t)(uint32_t)pt.x << 32 | (uint32_t)pt.y) + 0x10000);
 }
 
+/* The desktop's own window, which WindowFromPoint above never returns. */
+void *GetDesktopWindow(void)
+{
+    fprintf(stderr, "GetDesktopWindow()\n");
+    return (void *)0x10;
+}
+
 int AnimateWindow(void *hwnd, uint32_t time, uint32_t flags)
 {
     fprintf(stderr, "AnimateWindow(%p, %u, 0x%x)\n", hwnd, time, flags);
