@@ -8,7 +8,7 @@ Module Language
         '   Read currently selected lang from registry
         Dim LanguageFile As String = String.Empty
         Try
-            LanguageFile = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "Language", String.Empty))
+            LanguageFile = CStr(My.Computer.Registry.GetValue(APP_REGISTRY_KEY, "Language", String.Empty))
             If LanguageFile <> String.Empty Then
                 LanguageFile = My.Application.Info.DirectoryPath & "\Language\" & LanguageFile
                 If Not System.IO.File.Exists(LanguageFile) Then LanguageFile = String.Empty

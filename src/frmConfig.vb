@@ -53,7 +53,7 @@ Public Class frmConfig
             End Try
         Next
 
-        actProg = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "Browser", String.Empty)
+        actProg = My.Computer.Registry.GetValue(APP_REGISTRY_KEY, "Browser", String.Empty)
         ' Select the default entry first, so an empty, unknown or uninstalled stored browser falls
         ' back to it.
         cbbBrowsers.SelectedIndex = 0
@@ -67,7 +67,7 @@ Public Class frmConfig
         Try
             ' Interval is stored as a string. A value outside 1 to 120 makes the Value setter
             ' throw, which is swallowed, so the designer value stays.
-            numInterval.Value = CInt(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "Interval", "3"))
+            numInterval.Value = CInt(My.Computer.Registry.GetValue(APP_REGISTRY_KEY, "Interval", "3"))
         Catch ex As Exception
         End Try
 
@@ -76,7 +76,7 @@ Public Class frmConfig
 
         Dim action As Integer = NewMessageAction.SystemBeep
         Try
-            action = CInt(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "NewMessageEvent", NewMessageAction.SystemBeep))
+            action = CInt(My.Computer.Registry.GetValue(APP_REGISTRY_KEY, "NewMessageEvent", NewMessageAction.SystemBeep))
             ' Unknown stored numbers fall back to the system beep.
             Select Case action
                 Case NewMessageAction.DoNothing
@@ -90,24 +90,24 @@ Public Class frmConfig
         End Try
 
         Try
-            txtSoundFile.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "NewMessageSound", String.Empty)
+            txtSoundFile.Text = My.Computer.Registry.GetValue(APP_REGISTRY_KEY, "NewMessageSound", String.Empty)
         Catch ex As Exception
         End Try
 
         Try
-            Dim inboxUrlType As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "InboxUrlType", "default")
+            Dim inboxUrlType As String = My.Computer.Registry.GetValue(APP_REGISTRY_KEY, "InboxUrlType", "default")
             ' Any value other than "custom", in any letter case, means the default URL.
             If LCase(inboxUrlType) = "custom" Then
                 rbCustomInboxUrl.Checked = True
             Else
                 rbDefaultInboxUrl.Checked = True
             End If
-            txtInboxUrl.Text = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "InboxUrl", String.Empty)
+            txtInboxUrl.Text = My.Computer.Registry.GetValue(APP_REGISTRY_KEY, "InboxUrl", String.Empty)
         Catch ex As Exception
         End Try
 
         Try
-            Dim ChkVal As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "Check4Updates", "true")
+            Dim ChkVal As String = My.Computer.Registry.GetValue(APP_REGISTRY_KEY, "Check4Updates", "true")
             ' Only "false", in any letter case, turns update checks off. Any other value leaves
             ' them on.
             chkNewVersion.Checked = IIf(ChkVal.ToLower = "false", False, True)
@@ -155,9 +155,9 @@ Public Class frmConfig
             ' The default browser is stored as an empty string, so on the next load it matches no
             ' Tag and index 0 is selected.
             If cbbBrowsers.SelectedItem.Tag = DEFAULT_BROWSER Then
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "Browser", String.Empty, RegistryValueKind.String)
+                My.Computer.Registry.SetValue(APP_REGISTRY_KEY, "Browser", String.Empty, RegistryValueKind.String)
             Else
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "Browser", cbbBrowsers.SelectedItem.Tag, RegistryValueKind.String)
+                My.Computer.Registry.SetValue(APP_REGISTRY_KEY, "Browser", cbbBrowsers.SelectedItem.Tag, RegistryValueKind.String)
             End If
         Catch ex As Exception
         End Try
@@ -167,9 +167,9 @@ Public Class frmConfig
         If grpLanguage.Enabled Then
             Try
                 If cbbLanguage.SelectedItem.Tag = DEFAULT_LANGUAGE Then
-                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "Language", String.Empty, RegistryValueKind.String)
+                    My.Computer.Registry.SetValue(APP_REGISTRY_KEY, "Language", String.Empty, RegistryValueKind.String)
                 Else
-                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "Language", cbbLanguage.SelectedItem.Tag, RegistryValueKind.String)
+                    My.Computer.Registry.SetValue(APP_REGISTRY_KEY, "Language", cbbLanguage.SelectedItem.Tag, RegistryValueKind.String)
                 End If
                 ' Reload the language right after saving so the new choice takes effect.
                 Call Language.LoadCurrentLanguage()
@@ -178,7 +178,7 @@ Public Class frmConfig
         End If
 
         Try
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "Interval", CStr(numInterval.Value), RegistryValueKind.String)
+            My.Computer.Registry.SetValue(APP_REGISTRY_KEY, "Interval", CStr(numInterval.Value), RegistryValueKind.String)
         Catch ex As Exception
         End Try
 
@@ -193,12 +193,12 @@ Public Class frmConfig
                 If Not File.Exists(txtSoundFile.Text) Then
                     MessageBox.Show(Language.LanguageStrings.Options_MsgNonexistingSound, My.Application.Info.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
-                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "NewMessageSound", txtSoundFile.Text, RegistryValueKind.String)
+                    My.Computer.Registry.SetValue(APP_REGISTRY_KEY, "NewMessageSound", txtSoundFile.Text, RegistryValueKind.String)
                 End If
             Else
                 action = NewMessageAction.SystemBeep
             End If
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "NewMessageEvent", action)
+            My.Computer.Registry.SetValue(APP_REGISTRY_KEY, "NewMessageEvent", action)
         Catch ex As Exception
         End Try
 
@@ -208,15 +208,15 @@ Public Class frmConfig
             ' stored InboxUrl is left as it was.
             If rbCustomInboxUrl.Checked And Not txtInboxUrl.Text.Trim = "" Then
                 inboxUrlType = "custom"
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "InboxUrl", txtInboxUrl.Text)
+                My.Computer.Registry.SetValue(APP_REGISTRY_KEY, "InboxUrl", txtInboxUrl.Text)
             End If
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "InboxUrlType", inboxUrlType)
+            My.Computer.Registry.SetValue(APP_REGISTRY_KEY, "InboxUrlType", inboxUrlType)
         Catch ex As Exception
         End Try
 
         Try
             Dim updAct As String = IIf(chkNewVersion.Checked, "true", "false")
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "Check4Updates", updAct)
+            My.Computer.Registry.SetValue(APP_REGISTRY_KEY, "Check4Updates", updAct)
         Catch ex As Exception
         End Try
     End Sub
@@ -277,7 +277,7 @@ Public Class frmConfig
                 End If
             Next
 
-            Dim actLang As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail", "Language", String.Empty)
+            Dim actLang As String = My.Computer.Registry.GetValue(APP_REGISTRY_KEY, "Language", String.Empty)
             If actLang <> String.Empty Then
                 For Each CBItem As ComboItem In cbbLanguage.Items
                     If CBItem.Tag = actLang Then

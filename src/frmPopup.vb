@@ -657,7 +657,7 @@ Public Class frmPopup
     End Function
 
     Private Sub lblFamLink_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblFamLink.MouseClick
-        Constants.OpenUrl("http://www.famfamfam.com")
+        Constants.OpenUrl(FAMFAMFAM_URL)
         CloseNotifier()
     End Sub
 
