@@ -50,7 +50,7 @@ Public Class frmPopup
     ''' entries actually displayed is _EntryCollection.Count.
     ''' </summary>
     Private _iTotalCount As Integer
-    Private _iCurrenEntry As Integer
+    Private _iCurrentEntry As Integer
     Private _EntryCollection As Global.DorneNia.DorneNia.GmailAtomFeed.AtomFeedEntryCollection
 
     Private _Animator As FormAnimator
@@ -73,7 +73,7 @@ Public Class frmPopup
 
         _EntryCollection = Entries
         _iTotalCount = TotalCount
-        _iCurrenEntry = 0
+        _iCurrentEntry = 0
         ' The first entry is shown right away. Each timrUpdate tick (3500 ms in the designer)
         ' shows the next one, and the tick after the last closes the form, so N entries stay
         ' up for about N × 3500 ms.
@@ -86,13 +86,13 @@ Public Class frmPopup
     Private Sub ShowCurrentSummary()
         ' The >= test also covers an empty collection, which closes the popup at once. The
         ' timer is stopped first so that no tick advances past the end.
-        If _iCurrenEntry >= _EntryCollection.Count Then
+        If _iCurrentEntry >= _EntryCollection.Count Then
             timrUpdate.Stop()
             Close()
             Exit Sub
         End If
 
-        DisplayEntry(_EntryCollection(_iCurrenEntry))
+        DisplayEntry(_EntryCollection(_iCurrentEntry))
 
     End Sub
 
@@ -111,7 +111,7 @@ Public Class frmPopup
 
     Private Sub timrUpdate_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timrUpdate.Tick
 
-        _iCurrenEntry += 1
+        _iCurrentEntry += 1
         ShowCurrentSummary()
     End Sub
 
@@ -540,7 +540,7 @@ Public Class frmPopup
             Case SlideAction.DisplayingLast
 
                 tmrAnimation.Stop()
-                'Timer will be stopped within the CloseNotified sub!
+                'Timer will be stopped within the CloseNotifier sub!
                 CloseNotifier()
 
 
@@ -603,7 +603,7 @@ Public Class frmPopup
 
         ' The index is zero-based, so the first of 5 entries reads as 1 of 5, followed by its
         ' time.
-        sSeqTime = String.Format(sSeqTime, (_iCurrenEntry + 1).ToString, _iTotalCount, sReceivedTime)
+        sSeqTime = String.Format(sSeqTime, (_iCurrentEntry + 1).ToString, _iTotalCount, sReceivedTime)
 
         With lblSeqTime
             .Text = sSeqTime

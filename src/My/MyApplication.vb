@@ -26,9 +26,9 @@ Partial Friend Class MyApplication
     ''' Only loss of the network acts here. CheckMail(False) pauses checking, and regaining the
     ''' network does not restart it.
     ''' </summary>
-    Private Sub MyApplication_NetworkAvailabilityChanged(ByVal sender As Object, ByVal e1 As Microsoft.VisualBasic.Devices.NetworkAvailableEventArgs) Handles Me.NetworkAvailabilityChanged
+    Private Sub MyApplication_NetworkAvailabilityChanged(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.Devices.NetworkAvailableEventArgs) Handles Me.NetworkAvailabilityChanged
 
-        If e1.IsNetworkAvailable = False Then
+        If e.IsNetworkAvailable = False Then
 
             frmMain.CheckMail(False)
         End If
