@@ -48,15 +48,13 @@ Module WinApi
 
         Public ReadOnly Property Location() As Point
             Get
-                Dim newPoint As New Point(Left, Top)
-                Return newPoint
+                Return New Point(Left, Top)
             End Get
         End Property
 
         Public ReadOnly Property Size() As Size
             Get
-                Dim newSize As New Size(Width, Height)
-                Return newSize
+                Return New Size(Width, Height)
             End Get
         End Property
 

@@ -36,10 +36,7 @@ Public Class frmConfig
 
         Dim actProg As String
         For Each browser As String In Browsers
-            Dim actionKey As String
-
             Dim mainKey As String = "HKEY_LOCAL_MACHINE\SOFTWARE\Clients\StartMenuInternet\" + browser
-            actionKey = mainKey + "\shell\open\command"
             Try
                 Dim CBItem As New ComboItem
                 ' The browser key's default value is its display name. Keys with an empty name are
