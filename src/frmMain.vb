@@ -1,5 +1,4 @@
 Imports System.Web
-Imports DorneNia.DorneNia
 
 Public Class frmMain
 

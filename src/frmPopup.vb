@@ -51,7 +51,7 @@ Public Class frmPopup
     ''' </summary>
     Private _iTotalCount As Integer
     Private _iCurrentEntry As Integer
-    Private _EntryCollection As Global.DorneNia.DorneNia.GmailAtomFeed.AtomFeedEntryCollection
+    Private _EntryCollection As GmailAtomFeed.AtomFeedEntryCollection
 
     Private _Animator As FormAnimator
 
@@ -65,7 +65,7 @@ Public Class frmPopup
     ''' must run before the first DisplayEntry, which lays out labels from pnlMessage's client
     ''' rectangle.
     ''' </summary>
-    Public Sub ShowEntries(ByVal Entries As Global.DorneNia.DorneNia.GmailAtomFeed.AtomFeedEntryCollection, ByVal TotalCount As Integer)
+    Public Sub ShowEntries(ByVal Entries As GmailAtomFeed.AtomFeedEntryCollection, ByVal TotalCount As Integer)
         'Display the messages panel here!
         pnlInfoContainer.Visible = False
         pnlMsgContainer.Visible = True
@@ -589,7 +589,7 @@ Public Class frmPopup
         End With
     End Sub
 
-    Private Sub DisplayEntry(ByVal Entry As Global.DorneNia.DorneNia.GmailAtomFeed.AtomFeedEntry)
+    Private Sub DisplayEntry(ByVal Entry As GmailAtomFeed.AtomFeedEntry)
         Dim sSeqTime As String = Language.LanguageStrings.Notifier_MsgNumberOfTotalTimeStamp
         Dim sReceivedTime As String
         Dim sFrom As String
