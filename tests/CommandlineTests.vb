@@ -13,11 +13,11 @@ Public Class CommandlineTests
     <Fact>
     Public Sub MailboxOpensDefaultOrCustomInbox()
         UseStandInBrowser()
-        My.Computer.Registry.SetValue(APP_KEY, "InboxUrlType", "default")
-        My.Computer.Registry.SetValue(APP_KEY, "InboxUrl", "http://mail.example/inbox")
+        My.Computer.Registry.SetValue(APP_REGISTRY_KEY, "InboxUrlType", "default")
+        My.Computer.Registry.SetValue(APP_REGISTRY_KEY, "InboxUrl", "http://mail.example/inbox")
         Assert.False(Commandline.HandleArgs({"-MAILBOX"}))
         BrowserUrls(1)
-        My.Computer.Registry.SetValue(APP_KEY, "InboxUrlType", "Custom")
+        My.Computer.Registry.SetValue(APP_REGISTRY_KEY, "InboxUrlType", "Custom")
         Assert.False(Commandline.HandleArgs({"-mailbox"}))
         Assert.Equal({"http://mail.google.com/mail/", "http://mail.example/inbox"}, BrowserUrls(2))
 

@@ -10,7 +10,6 @@ Imports System.Threading
 ''' and the stand-in mail server. tests/run.sh gives the run its own HOME and machine registry.
 ''' </summary>
 Module TestEnvironment
-    Public Const APP_KEY As String = "HKEY_CURRENT_USER\Software\EVRARO Teknikk\EVRARO Gmail"
     Public ReadOnly StubsDir As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs"))
     Public ReadOnly BrowserLog As String = Path.Combine(Path.GetTempPath(), "dornenia-tests-browser.log")
 
@@ -82,7 +81,7 @@ Module TestEnvironment
         Const Key As String = "HKEY_LOCAL_MACHINE\SOFTWARE\Clients\StartMenuInternet\StandIn"
         My.Computer.Registry.SetValue(Key, "", "Stand-in browser")
         My.Computer.Registry.SetValue(Key & "\shell\open\command", "", Path.Combine(StubsDir, "browser"))
-        My.Computer.Registry.SetValue(APP_KEY, "Browser", "StandIn")
+        My.Computer.Registry.SetValue(APP_REGISTRY_KEY, "Browser", "StandIn")
         File.Delete(BrowserLog)
     End Sub
 

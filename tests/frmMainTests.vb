@@ -7,8 +7,8 @@ Imports DorneNia.My
 Public Class frmMainTests
 
     Private Function StartMain(Optional ByVal CheckForUpdates As Boolean = False) As frmMain
-        My.Computer.Registry.SetValue(APP_KEY, "Check4Updates", If(CheckForUpdates, "true", "false"))
-        My.Computer.Registry.SetValue(APP_KEY, "NewMessageEvent", 1)
+        My.Computer.Registry.SetValue(APP_REGISTRY_KEY, "Check4Updates", If(CheckForUpdates, "true", "false"))
+        My.Computer.Registry.SetValue(APP_REGISTRY_KEY, "NewMessageEvent", 1)
         Return OnUi(Function()
                         MyProject.Forms.frmMain = Nothing
                         Language.LoadCurrentLanguage()
@@ -80,7 +80,7 @@ Public Class frmMainTests
     Public Sub MenuItemsOpenTheirPagesInTheBrowser()
         Using Server As New MailServer
             SaveAccount(MailServer.USER, MailServer.PASSWORD)
-            My.Computer.Registry.SetValue(APP_KEY, "InboxUrlType", "default")
+            My.Computer.Registry.SetValue(APP_REGISTRY_KEY, "InboxUrlType", "default")
             Dim Main As frmMain = StartMain()
             Try
                 UseStandInBrowser()
@@ -115,7 +115,7 @@ Public Class frmMainTests
         Norsk.Save(Path.Combine(LanguageDir, "norsk.lng"))
         Dim SoundFile As String = Path.Combine(StubsDir, "..", "src", "My", "Resources", "boing_1.wav")
         UseStandInBrowser()
-        My.Computer.Registry.SetValue(APP_KEY, "Browser", "")
+        My.Computer.Registry.SetValue(APP_REGISTRY_KEY, "Browser", "")
 
         Using Server As New MailServer
             SaveAccount(MailServer.USER, MailServer.PASSWORD)
@@ -166,7 +166,7 @@ Public Class frmMainTests
                 WaitFor(Function() Options.IsDisposed)
             Finally
                 StopMain()
-                My.Computer.Registry.SetValue(APP_KEY, "Language", "")
+                My.Computer.Registry.SetValue(APP_REGISTRY_KEY, "Language", "")
                 Directory.Delete(LanguageDir, True)
             End Try
         End Using
